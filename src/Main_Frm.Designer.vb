@@ -514,6 +514,7 @@ Partial Class Main_Frm
         Me.GameSelect_Lbl.Name = "GameSelect_Lbl"
         Me.GameSelect_Lbl.Size = New System.Drawing.Size(253, 23)
         Me.GameSelect_Lbl.TabIndex = 24
+        Me.GameSelect_Lbl.Text = "..."
         '
         'CustServer_CFG_Chk
         '
@@ -537,6 +538,7 @@ Partial Class Main_Frm
         Me.MapSelect_Lbl.Name = "MapSelect_Lbl"
         Me.MapSelect_Lbl.Size = New System.Drawing.Size(253, 23)
         Me.MapSelect_Lbl.TabIndex = 26
+        Me.MapSelect_Lbl.Text = "..."
         '
         'SortiBatFile_Txt
         '

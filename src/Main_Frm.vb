@@ -28,7 +28,7 @@ Public Class Main_Frm
     Dim RconUse As String = ""
     Dim WorkshopUse As String = ""
     Dim InsgDir_Racine As String = RepGame
-    Dim InsgDir_Logs As String = "logs"
+    Dim InsgDir_Logs As String = RepGame & "logs"
     Dim InsgDir_Insurgency As String = MapCycle
     Dim InsgDir_Cfg As String = ServerCFG
     Dim InsgDir_Maps As String = MapCycle & "maps"
@@ -619,6 +619,7 @@ Public Class Main_Frm
                     X64_Chk.Checked = True
                 Else
                     X32_Chk.Checked = True
+                    X64_Chk.Checked = False
                 End If
                 MaxPlayer_Cbx.Text = Conf_Lst.Items(5).ToString
                 GameSelect_Lbl.Text = Conf_Lst.Items(6).ToString

@@ -354,7 +354,7 @@ Public Class Main_Frm
                 VerifyConfigResult = 1
                 Exit Sub
             End If
-            If MapSelect_Lbl.Text = "..." Then
+            If MapSelect_Lbl.Text = "..." Or MapSelect_Lbl.Text = "" Then
                 Message_Msg("Clic on List Map for Select a Map to Start")
                 VerifyConfigResult = 1
             End If
@@ -759,9 +759,9 @@ Public Class Main_Frm
 
             My.Computer.Network.DownloadFile(AdressFihUpdt, FolderTemp & "\" & NameFihUpdtSave)
 
-            Dim reader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
-            VerifUpdateWeb = CInt(reader.ReadToEnd())
-            reader.Close()
+            Using reader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
+                VerifUpdateWeb = CInt(reader.ReadToEnd())
+            End Using
 
             ' The Integer from the file is compared with the String VersionUpdt, so VB converts
             ' and compares them as numbers. A file holding 5 against "4" announces an update; a
@@ -771,11 +771,13 @@ Public Class Main_Frm
             End If
 
         Catch ex As WebException
-            ' Only a WebException is handled here. The empty file left in the temp folder is
-            ' deleted by the next check before it downloads.
+            ' The empty file left in the temp folder is deleted by the next check before it
+            ' downloads.
             File.Create(FolderTemp & "\" & NameFihUpdtSave).Close()
             MessageBox.Show(messageUPDTerror, messageVerifUpdt, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Catch ex As Exception
+            AlertERROR("UpdateVerif", ex.Message & "--" & ex.GetType.ToString)
         End Try
     End Sub
 
@@ -791,9 +793,9 @@ Public Class Main_Frm
 
             My.Computer.Network.DownloadFile(AdressFihUpdt, FolderTemp & "\" & NameFihUpdtSave)
 
-            Dim reader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
-            VerifUpdateWeb = CInt(reader.ReadToEnd())
-            reader.Close()
+            Using reader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
+                VerifUpdateWeb = CInt(reader.ReadToEnd())
+            End Using
 
             If VerifUpdateWeb <> VersionUpdt Then
                 AnnonceUpdate()
@@ -805,6 +807,8 @@ Public Class Main_Frm
             File.Create(FolderTemp & "\" & NameFihUpdtSave).Close()
             MessageBox.Show(messageUPDTerror, messageVerifUpdt, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Catch ex As Exception
+            AlertERROR("UpdateVerifClik", ex.Message & "--" & ex.GetType.ToString)
         End Try
     End Sub
 

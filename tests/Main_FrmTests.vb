@@ -76,6 +76,9 @@ Public Class Main_FrmTests
         Dim AtStart As List(Of String) = Nothing
         Open(AtStart)
         Assert.Equal({Offer}, AtStart)
+        Serve("Version 4")
+        Open(AtStart)
+        Assert.StartsWith("InsgAdmin - Error -|", AtStart.Single())
 
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
         Assert.Equal({"Verify update|You are not connected to internet. Verify update is not possible."}, Dialogs(Sub() F.VerifyUpdt_Mnu.PerformClick()))
@@ -93,12 +96,13 @@ Public Class Main_FrmTests
     <Fact>
     Public Sub GameMode_FillsTheMapListFromItsMapcycle()
         Dim F As Main_Frm = Open()
+        Fill(F)
         F.GameMod_Cbx.SelectedItem = "PVP"
         F.GameMod_Lst.SelectedItem = "Push"
         Raise(F.GameMod_Lst, "Click")
         Assert.Equal(Lines("ins-ds/insurgency/mapcycle_push.txt"), F.MapMod_Lst.Items.Cast(Of String))
         Assert.Equal("mapcycle_push.txt", F.GameSelect_Lbl.Text)
-        Assert.Equal("", F.MapSelect_Lbl.Text)
+        Assert.Equal({"InsgAdmin|Clic on List Map for Select a Map to Start"}, Save(F))
     End Sub
 
     <Fact>

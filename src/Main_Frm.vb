@@ -409,8 +409,7 @@ Public Class Main_Frm
             ' implicit conversion.
             NomFihOpen = CType(sender, ToolStripItem).Tag
 
-            FileOpenName_Txt.Text = (NomFihOpen)
-            Dim FileOpenName As String = Path.GetFileName(NomFihOpen)
+            FileOpenName_Txt.Text = NomFihOpen
 
             If FileOpenName_Txt.Text <> "" Then
 

@@ -842,16 +842,11 @@ Public Class Main_Frm
     Public Function AlertERROR(ByVal numERROR As String, ByVal NotifERROR As String) As String
 
         ' Appends the section name and message to errorFile.log, then offers to open that file. It
-        ' returns the section name unchanged; the callers shown discard it.
+        ' returns the section name unchanged; its callers discard it.
         Dim messageERROR As String
         Dim captionERROR As String = "InsgAdmin - Error -"
-        Dim num As String
 
         messageERROR = "Error! The program will continue." & vbCrLf & "Open, error log file?" & vbCrLf & "[" & AppDirFiles & "\errorFile.log]"
-
-        ' Keep the name of the section
-        '------------------------------------------------------------------------------------
-        num = numERROR
 
         ' Write error
         '-------------------------------------------------------------------------------------
@@ -878,9 +873,9 @@ Public Class Main_Frm
             System.Diagnostics.Process.Start(AppDirFiles & "\errorFile.log")
         End If
 
-        ' Return value of the variable "num"
+        ' Return the name of the section
         '------------------------------------------------------------------------------------
-        Return num
+        Return numERROR
 
     End Function
 

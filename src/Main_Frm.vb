@@ -650,12 +650,11 @@ Public Class Main_Frm
             ' The map choice is cleared so that a map from the previous cycle is not kept.
             MapMod_Lst.Items.Clear()
             MapSelect_Lbl.Text = ""
-            Dim ListClic As String = GameMod_Lst.Text
             ' Each case must match a line of insg_game_mode_coop.txt or insg_game_mode_pvp.txt
             ' letter for letter. An unmatched entry leaves the map list empty and GameSelect_Lbl
             ' unchanged. A missing mapcycle file throws FileNotFoundException, which goes to
             ' AlertERROR.
-            Select Case ListClic
+            Select Case GameMod_Lst.Text
                 Case "Ambush"
                     MapMod_Lst.Items.AddRange(File.ReadAllLines(MapCycle & "mapcycle_ambush.txt"))
                     GameSelect_Lbl.Text = "mapcycle_ambush.txt"

@@ -713,11 +713,11 @@ Public Class Main_Frm
     Private Sub Log_Log(ByVal Log_Str As String)
         Try
 
-            Dim Log_StrReturn As StreamWriter
-            Log_StrReturn = File.AppendText(AppDirFiles & "insg_Log.log")
+            Dim Log_File As StreamWriter
+            Log_File = File.AppendText(AppDirFiles & "insg_Log.log")
             ' Date.Now is written in the current culture's format.
-            Log_StrReturn.Write(Date.Now & " -- " & Log_Str & vbCrLf)
-            Log_StrReturn.Close()
+            Log_File.Write(Date.Now & " -- " & Log_Str & vbCrLf)
+            Log_File.Close()
 
         Catch ex As Exception
             AlertERROR("Log_Log", ex.Message & "--" & ex.GetType.ToString)

@@ -1,6 +1,3 @@
-Imports System.Net
-Imports InsgAdmin
-
 ''' <summary>The jobs of Main_Frm, one test each, then the rules they rest on.</summary>
 Public Class Main_FrmTests
     Implements IDisposable

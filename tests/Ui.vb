@@ -1,8 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Reflection
-Imports InsgAdmin
-
 ''' <summary>
 ''' Opens Main_Frm as the program does, raises its controls' events as a person would and answers
 ''' the message boxes it shows. The update site is the stand-in, served from a folder on loopback.
